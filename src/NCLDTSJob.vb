@@ -39,34 +39,34 @@ End Class
 
 Public Class NCLDTSJob
 
-    Private __sDTSFilePath As String
-    Private __sDTSFileName As String
+    Private m_sDTSFilePath As String
+    Private m_sDTSFileName As String
 
     Public Sub New(ByVal DTSFilePath As String, ByVal DTSFileName As String)
         ' Trim before testing, so " C:\Jobs " becomes "C:\Jobs\"; an empty folder becomes "\".
         If Right(DTSFilePath.Trim, 1) = "\" Then
-            __sDTSFilePath = DTSFilePath.Trim
+            m_sDTSFilePath = DTSFilePath.Trim
         Else
-            __sDTSFilePath = DTSFilePath.Trim & "\"
+            m_sDTSFilePath = DTSFilePath.Trim & "\"
         End If
-        __sDTSFileName = DTSFileName.Trim
+        m_sDTSFileName = DTSFileName.Trim
     End Sub
 
     ReadOnly Property DTSFilePath() As String
         Get
-            Return __sDTSFilePath
+            Return m_sDTSFilePath
         End Get
     End Property
 
     ReadOnly Property DTSFileName() As String
         Get
-            Return __sDTSFileName
+            Return m_sDTSFileName
         End Get
     End Property
 
     ReadOnly Property DTSFileNameWPath() As String
         Get
-            Return __sDTSFilePath & __sDTSFileName
+            Return m_sDTSFilePath & m_sDTSFileName
         End Get
     End Property
 
